@@ -404,6 +404,15 @@ Public Class frmCambioPWDireccion
 
     End Function
 
+    Private Function ObtenerPassword() As String
+
+        'La contraseña guardada de la cuenta ("" si no hay)
+        Dim data As DataTableReader = bd.ConsultaBD_DataTableReader(My.Resources.NombresRecursos.ConsultaUsuarioCBD)
+        If data.Read Then Return data.Item(0).ToString()
+        Return ""
+
+    End Function
+
     Private Sub CerraError(sender As Object, e As EventArgs) Handles Button1.Click
 
         'Cerramos el panel del error

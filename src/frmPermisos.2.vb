@@ -45,6 +45,19 @@ Partial Public Class frmPermisos
         Return bln_CambiosPendientes
     End Function
 
+    ''' <summary>True graba los permisos con el id del cliente: la conexión tiene cliente.</summary>
+    Private ReadOnly Property Grabacionpermisos As Boolean
+        Get
+            Return _database.idCliente > 0
+        End Get
+    End Property
+
+    ''' <summary>Si la instalación tiene el módulo de notas de crédito (tabla configuracion; sin fila, no).</summary>
+    Private Function Permitir_Notas_Credito() As Boolean
+        Dim drConfiguracion As DataTableReader = _database.ConsultaBD_DataTableReader("SELECT notas_credito FROM configuracion")
+        Return drConfiguracion.Read() AndAlso CBool(drConfiguracion("notas_credito"))
+    End Function
+
     Private Sub Ev_ClickBoton(obj As Object, objetoPanel As Object)
         Dim obj_Context As New PanelTactil.ObjetoPanel
         obj_Context = CType(objetoPanel, PanelTactil.ObjetoPanel)

@@ -1,0 +1,47 @@
+Imports Mono.Data.Sqlite
+
+''' <summary>Base de las pruebas: una base de datos nueva del esquema, y al terminar se sale de cada pantalla abierta.</summary>
+Public MustInherit Class Prueba
+    Implements IDisposable
+
+    ''' <summary>Crea la base de datos nombre.db con el esquema y el SQL dado, y la abre como la abre el programa.</summary>
+    Protected Shared Function Abrir(ByVal nombre As String, Optional ByVal sql As String = "", Optional ByVal idCliente As Integer = 0) As ConexionBD.ConexionBD
+        Dim ruta As String = IO.Path.Combine(IO.Path.GetTempPath(), "nivelesacceso-" & nombre & ".db")
+        IO.File.Delete(ruta)
+        Dim bd As New ConexionBD.ConexionBD With {.conexion = New SqliteConnection("Data Source=" & ruta), .idCliente = idCliente}
+        bd.conexion.Open()
+        bd.GrabacionBD(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")) & sql)
+        Return bd
+    End Function
+
+    Protected Shared Function Utilidades(ByVal bd As ConexionBD.ConexionBD) As Utilidades.Utilidades1
+        Return New Utilidades.Utilidades1(bd.conexion, "", "", "", Application.StartupPath)
+    End Function
+
+    Protected Shared Function Buscar(Of T As Control)(ByVal f As Form, ByVal nombre As String) As T
+        Return CType(f.Controls.Find(nombre, True)(0), T)
+    End Function
+
+    Protected Shared Sub Pulsar(ByVal f As Form, ByVal boton As String)
+        Buscar(Of Button)(f, boton).PerformClick()
+    End Sub
+
+    ''' <summary>Las filas de la consulta, una cadena por fila con sus columnas separadas por |.</summary>
+    Protected Shared Function Filas(ByVal bd As ConexionBD.ConexionBD, ByVal sql As String) As List(Of String)
+        Dim lista As New List(Of String)
+        Dim datos As DataTableReader = bd.ConsultaBD_DataTableReader(sql)
+        Do While datos.Read()
+            Dim valores(datos.FieldCount - 1) As Object
+            datos.GetValues(valores)
+            lista.Add(String.Join("|", valores))
+        Loop
+        Return lista
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Pulsar(f, "cmd_Salir")
+        Next
+    End Sub
+
+End Class
