@@ -17,6 +17,7 @@ Partial Public Class frmPermisos
     Private Sub frmPermisos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BackColor = _colorer.ObtenerColor_Barras
         PantallaInicial()
+        lblCambios.Visible = CambiosSinAplicar()
         ' Stacks the panels under the header: with a header of 60 and a selection panel of 300,
         ' the selection panel sits at 72 and the buttons at 376.
         frSelEmpleado.Top = (fr_cabecera.Height + 12)

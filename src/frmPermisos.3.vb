@@ -166,6 +166,7 @@ Partial Public Class frmPermisos
         Next
         cmdCambiarContraseña.Visible = True
         Button2.Visible = True
+        _isInitialized = True
 
     End Sub
 
