@@ -34,15 +34,15 @@ Partial Public Class frmPermisos
             If _database.tienda > 0 Then str_SentenciaSQL &= " AND TIENDAS_CODTIENDAS=" & _database.tienda
         End If
         Dim drPendientes As DataTableReader = _database.ConsultaBD_DataTableReader(str_SentenciaSQL)
-        If drPendientes.Read() = True Then
-            ' Only the first row returned is examined; an empty result leaves the answer False. A
+        Do While bln_CambiosPendientes = False And drPendientes.Read() = True
+            ' Rows are examined until one is pending; an empty result leaves the answer False. A
             ' null status counts as pending, like "Pendiente" and "Revocado".
             If IsDBNull(drPendientes("PER_STATUS")) = True Then
                 bln_CambiosPendientes = True
             ElseIf drPendientes("PER_STATUS") = "Pendiente" Or drPendientes("PER_STATUS") = "Revocado" Then
                 bln_CambiosPendientes = True
             End If
-        End If
+        Loop
         Return bln_CambiosPendientes
     End Function
 

@@ -193,7 +193,7 @@ Public Class PermisosTests
     <Fact>
     Public Sub CambiosPendientesSeMuestranAlAbrir()
         For Each estado In {"NULL", "'Revocado'", "'Aplicado'"}
-            Dim bd = Abrir("pendientes", Empleados & "INSERT INTO PERMISOS_EMPLEADO (EMPLEADOS_CODIGO, PER_DLL, PER_FORMULARIO, PER_BOTON, PER_STATUS) VALUES (1, 'a', 'b', 'c', " & estado & ");")
+            Dim bd = Abrir("pendientes", Empleados & "INSERT INTO PERMISOS_EMPLEADO (EMPLEADOS_CODIGO, PER_DLL, PER_FORMULARIO, PER_BOTON, PER_STATUS) VALUES (2, 'x', 'y', 'z', 'Aplicado'), (1, 'a', 'b', 'c', " & estado & ");")
             Assert.Equal(estado <> "'Aplicado'", Buscar(Of Label)(Abrir_permisos(bd), "lblCambios").Visible)
             Dispose()
         Next
