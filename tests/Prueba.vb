@@ -1,8 +1,33 @@
+Imports AccessControl.Support
 Imports Mono.Data.Sqlite
 
 ''' <summary>Base de las pruebas: una base de datos nueva del esquema, y al terminar se sale de cada pantalla abierta.</summary>
 Public MustInherit Class Prueba
     Implements IDisposable
+
+    Public Sub New()
+        FeatureFlags.Enabled = False
+        FeatureFlags.Mistablets = False
+    End Sub
+
+    ''' <summary>Hace la acción cerrando cada mensaje modal que muestre; devuelve cuántos cerró.</summary>
+    Protected Shared Function CerrandoMensajes(ByVal accion As Action) As Integer
+        Dim cerrados As Integer = 0
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       m.Close()
+                                       cerrados += 1
+                                   Next
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Stop()
+        End Try
+        Return cerrados
+    End Function
 
     ''' <summary>Crea la base de datos nombre.db con el esquema y el SQL dado, y la abre como la abre el programa.</summary>
     Protected Shared Function Abrir(ByVal nombre As String, Optional ByVal sql As String = "", Optional ByVal idCliente As Integer = 0) As ConexionBD.ConexionBD
