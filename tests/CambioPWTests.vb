@@ -13,12 +13,6 @@ Public Class CambioPWTests
         Return f
     End Function
 
-    Private Shared Sub Escribir(ByVal f As Form, ByVal ParamArray campos() As String)
-        For i As Integer = 0 To campos.Length - 1 Step 2
-            Buscar(Of TextBox)(f, campos(i)).Text = campos(i + 1)
-        Next
-    End Sub
-
     Private Shared Sub Fecha(ByVal f As Form, ByVal dia As Integer, ByVal mes As Integer, ByVal anyo As Integer)
         Buscar(Of NumericUpDown)(f, "numAnyo").Value = anyo
         Buscar(Of NumericUpDown)(f, "numMes").Value = mes
@@ -159,31 +153,16 @@ Public Class CambioPWTests
     <Fact>
     Public Sub AyudaFocoCancelarYSalir()
         Dim bd = Abrir("ayuda2", Cuenta)
-        Dim pdf = IO.Path.Combine(Application.StartupPath, "Ayuda.pdf")
-        Dim marca = IO.Path.Combine(IO.Path.GetTempPath(), "nivelesacceso-ayuda-pw")
-        IO.File.Delete(marca)
-        ' Un "PDF" ejecutable que deja constancia de que se abrió
-        IO.File.WriteAllText(pdf, "#!/bin/sh" & vbLf & "touch '" & marca & "'" & vbLf)
-        Process.Start("chmod", "+x """ & pdf & """").WaitForExit()
-        Try
-            Dim f = Abrir_cambio(bd, False)
-            Pulsar(f, "cmdAyuda")
-            Dim espera = Stopwatch.StartNew()
-            Do Until IO.File.Exists(marca) OrElse espera.ElapsedMilliseconds > 5000
-                Threading.Thread.Sleep(50)
-            Loop
-            Assert.True(IO.File.Exists(marca))
-            Dim antigua = Buscar(Of TextBox)(f, "txtPWAnt")
-            antigua.Focus()
-            Assert.Equal(Color.Yellow, antigua.BackColor)
-            Buscar(Of TextBox)(f, "txtPwNueva").Focus()
-            Assert.Equal(Color.White, antigua.BackColor)
-            Pulsar(f, "cmdCancelar")
-            Assert.True(f.IsDisposed)
-            Assert.NotSame(f, Abrir_cambio(bd, False))
-        Finally
-            IO.File.Delete(pdf)
-        End Try
+        Dim f = Abrir_cambio(bd, False)
+        Assert.True(SeAbre(IO.Path.Combine(Application.StartupPath, "Ayuda.pdf"), Sub() Pulsar(f, "cmdAyuda")))
+        Dim antigua = Buscar(Of TextBox)(f, "txtPWAnt")
+        antigua.Focus()
+        Assert.Equal(Color.Yellow, antigua.BackColor)
+        Buscar(Of TextBox)(f, "txtPwNueva").Focus()
+        Assert.Equal(Color.White, antigua.BackColor)
+        Pulsar(f, "cmdCancelar")
+        Assert.True(f.IsDisposed)
+        Assert.NotSame(f, Abrir_cambio(bd, False))
     End Sub
 
 End Class

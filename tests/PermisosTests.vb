@@ -136,9 +136,7 @@ Public Class PermisosTests
         Dim f = Elegir_Ana(bd)
         Pulsar(f, "cmdCambiarContraseña")
         Assert.True(Buscar(Of Panel)(f, "frCambioContraseñas").Visible)
-        Buscar(Of TextBox)(f, "txtAntigua").Text = "a1"
-        Buscar(Of TextBox)(f, "txtNueva").Text = "n'1"
-        Buscar(Of TextBox)(f, "txtConfirmacion").Text = "n'1"
+        Escribir(f, "txtAntigua", "a1", "txtNueva", "n'1", "txtConfirmacion", "n'1")
         Pulsar(f, "cmdAceptar")
         Assert.Equal({"n'1", "b2"}, Filas(bd, "SELECT contraseña FROM empleados ORDER BY codigo"))
         Assert.True(Buscar(Of Panel)(f, "Panel6").Visible)
@@ -152,9 +150,7 @@ Public Class PermisosTests
         Dim f = Elegir_Ana(bd)
         Pulsar(f, "cmdCambiarContraseña")
         For Each intento In {({"b2", "n1", "n1"}), ({"a1", "n1", "n2"})}
-            Buscar(Of TextBox)(f, "txtAntigua").Text = intento(0)
-            Buscar(Of TextBox)(f, "txtNueva").Text = intento(1)
-            Buscar(Of TextBox)(f, "txtConfirmacion").Text = intento(2)
+            Escribir(f, "txtAntigua", intento(0), "txtNueva", intento(1), "txtConfirmacion", intento(2))
             Pulsar(f, "cmdAceptar")
             Assert.Equal({"a1", "b2"}, Filas(bd, "SELECT contraseña FROM empleados ORDER BY codigo"))
         Next
@@ -166,28 +162,12 @@ Public Class PermisosTests
     <Fact>
     Public Sub AyudaAbreElPdfYSalirDejaAbrirOtro()
         Dim bd = Abrir("ayuda", Empleados)
-        Dim carpeta = IO.Path.Combine(Application.StartupPath, "Ayuda", "00 Informacion")
-        Dim pdf = IO.Path.Combine(carpeta, "Ingresar_empleados_y_configurar_permisos.pdf")
-        Dim marca = IO.Path.Combine(IO.Path.GetTempPath(), "nivelesacceso-ayuda-abierta")
-        IO.File.Delete(marca)
-        IO.Directory.CreateDirectory(carpeta)
-        ' Un "PDF" ejecutable que deja constancia de que se abrió
-        IO.File.WriteAllText(pdf, "#!/bin/sh" & vbLf & "touch '" & marca & "'" & vbLf)
-        Process.Start("chmod", "+x """ & pdf & """").WaitForExit()
-        Try
-            Dim f = Abrir_permisos(bd)
-            Pulsar(f, "cmdAyuda")
-            Dim espera = Stopwatch.StartNew()
-            Do Until IO.File.Exists(marca) OrElse espera.ElapsedMilliseconds > 5000
-                Threading.Thread.Sleep(50)
-            Loop
-            Assert.True(IO.File.Exists(marca))
-            Pulsar(f, "cmd_Salir")
-            Assert.True(f.IsDisposed)
-            Assert.NotSame(f, Abrir_permisos(bd))
-        Finally
-            IO.Directory.Delete(IO.Path.Combine(Application.StartupPath, "Ayuda"), True)
-        End Try
+        Dim f = Abrir_permisos(bd)
+        Dim carpeta = IO.Path.Combine(Application.StartupPath, "Ayuda")
+        Assert.True(SeAbre(IO.Path.Combine(carpeta, "00 Informacion", "Ingresar_empleados_y_configurar_permisos.pdf"), Sub() Pulsar(f, "cmdAyuda"), carpeta))
+        Pulsar(f, "cmd_Salir")
+        Assert.True(f.IsDisposed)
+        Assert.NotSame(f, Abrir_permisos(bd))
     End Sub
 
     <Fact>

@@ -43,6 +43,33 @@ Public MustInherit Class Prueba
         Return New Utilidades.Utilidades1(bd.conexion, "", "", "", Application.StartupPath)
     End Function
 
+    ''' <summary>Pone en ruta un "PDF" ejecutable que deja una marca al abrirse, hace la acción y
+    ''' dice si se abrió (espera hasta 5 s); después borra el fichero y la carpeta dada.</summary>
+    Protected Shared Function SeAbre(ByVal ruta As String, ByVal accion As Action, Optional ByVal borrar As String = Nothing) As Boolean
+        Dim marca As String = ruta & ".abierto"
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(ruta))
+        IO.File.WriteAllText(ruta, "#!/bin/sh" & vbLf & "touch '" & marca & "'" & vbLf)
+        Process.Start("chmod", "+x """ & ruta & """").WaitForExit()
+        Try
+            accion()
+            Dim espera = Stopwatch.StartNew()
+            Do Until IO.File.Exists(marca) OrElse espera.ElapsedMilliseconds > 5000
+                Threading.Thread.Sleep(50)
+            Loop
+            Return IO.File.Exists(marca)
+        Finally
+            IO.File.Delete(ruta)
+            IO.File.Delete(marca)
+            If borrar IsNot Nothing Then IO.Directory.Delete(borrar, True)
+        End Try
+    End Function
+
+    Protected Shared Sub Escribir(ByVal f As Form, ByVal ParamArray campos() As String)
+        For i As Integer = 0 To campos.Length - 1 Step 2
+            Buscar(Of TextBox)(f, campos(i)).Text = campos(i + 1)
+        Next
+    End Sub
+
     Protected Shared Function Buscar(Of T As Control)(ByVal f As Form, ByVal nombre As String) As T
         Return CType(f.Controls.Find(nombre, True)(0), T)
     End Function
