@@ -58,6 +58,9 @@ Public Class PermisosTests
         Dim otra = secciones(Abrir("instalacion" & StringLookup.Get(5168)))
         Assert.Contains(StringLookup.GetText(10292), otra)
         Assert.DoesNotContain(StringLookup.GetText(8799), otra)
+        Dispose()
+        Dim seccion = Arbol(Abrir_permisos(Abrir("modulo" & StringLookup.Get(5062)))).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = StringLookup.GetText(12515))
+        Assert.Equal(StringLookup.GetText(13161), seccion.LastNode.Text)
     End Sub
 
     <Fact>
