@@ -17,10 +17,14 @@ Public Class PermisosTests
         Return f
     End Function
 
-    ''' <summary>Abre el formulario y pulsa el botón del empleado Ana.</summary>
+    ''' <summary>Pulsa el botón del primer empleado, Ana.</summary>
+    Private Shared Sub Pulsar_Ana(ByVal f As frmPermisos)
+        CType(Buscar(Of Control)(f, "panelEmpleados").Controls(0), Button).PerformClick()
+    End Sub
+
     Private Shared Function Elegir_Ana(ByVal bd As ConexionBD.ConexionBD) As frmPermisos
         Dim f = Abrir_permisos(bd)
-        CType(Buscar(Of Control)(f, "panelEmpleados").Controls(0), Button).PerformClick()
+        Pulsar_Ana(f)
         Return f
     End Function
 
@@ -69,7 +73,7 @@ Public Class PermisosTests
         Dim f = Abrir_permisos(bd)
         Dim p = CType(Arbol(f).Nodes(1).Nodes(2).Tag, Permisos)
         bd.GrabacionBD("INSERT INTO PERMISOS_EMPLEADO (EMPLEADOS_CODIGO, PER_DLL, PER_FORMULARIO, PER_BOTON, PER_STATUS) VALUES (1, '" & p.dll & "', '" & p.formulario & "', '" & p.boton & "', 'Aplicado')")
-        CType(Buscar(Of Control)(f, "panelEmpleados").Controls(0), Button).PerformClick()
+        Pulsar_Ana(f)
         Assert.Equal("PERMISOS - Ana, R.", Buscar(Of Label)(f, "lblTitulo").Text)
         Assert.True(Arbol(f).Visible)
         Assert.False(Buscar(Of Control)(f, "frSelEmpleado").Visible)
