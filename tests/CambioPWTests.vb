@@ -27,6 +27,14 @@ Public Class CambioPWTests
         Return f
     End Function
 
+    ''' <summary>Cada control cabe en su contenedor, así que se ve entero y se puede pulsar.</summary>
+    Private Shared Sub Cabe(ByVal c As Control)
+        For Each h As Control In c.Controls
+            Assert.True(c.ClientRectangle.Contains(h.Bounds), h.Name & " " & h.Bounds.ToString() & " fuera de " & c.Name)
+            Cabe(h)
+        Next
+    End Sub
+
     <Fact>
     Public Sub AbreEnModoCambioYEnModoRecuerdo()
         Dim bd = Abrir("abrir", Cuenta)
@@ -35,12 +43,15 @@ Public Class CambioPWTests
         Assert.False(Buscar(Of Panel)(f, "Panel6").Visible)
         Assert.True(Buscar(Of Button)(f, "cmdRecuerdaPW").Visible)
         Assert.Equal(Date.Now.Year, CInt(Buscar(Of NumericUpDown)(f, "numAnyo").Maximum))
+        Assert.True(Screen.PrimaryScreen.Bounds.Contains(New Rectangle(Point.Empty, f.MinimumSize)))
+        Cabe(f)
         Pulsar(f, "cmd_Salir")
         f = Abrir_cambio(bd, True)
         Assert.True(Buscar(Of Panel)(f, "Panel6").Visible)
         Assert.False(Buscar(Of Panel)(f, "Panel7").Visible)
         Assert.False(Buscar(Of Button)(f, "cmdRecuerdaPW").Visible)
         Assert.True(Buscar(Of Label)(f, "lblTitulo2").Visible)
+        Cabe(f)
     End Sub
 
     <Fact>
@@ -52,6 +63,7 @@ Public Class CambioPWTests
         f = Abrir_cambio(Abrir("esp_cites"), False)
         Assert.True(Buscar(Of Button)(f, "cmdAyuda").Visible)
         Assert.True(Buscar(Of Button)(f, "cmdYoutube").Visible)
+        Assert.False(Buscar(Of Button)(f, "cmdAyuda").Bounds.Contains(Buscar(Of Button)(f, "cmdYoutube").Bounds))
     End Sub
 
     <Fact>
