@@ -10,6 +10,7 @@ Public Class PermisosTests
 
     Private Const Empleados As String = "INSERT INTO empleados VALUES (1, 'Ana', 'Ruiz', 'a1'), (2, 'Luis', 'Pérez', 'b2');"
     Private Const Filas_permisos As String = "SELECT EMPLEADOS_CODIGO, PER_DLL, PER_FORMULARIO, PER_BOTON, TIENDAS_ID_CLIENTE, PER_STATUS FROM PERMISOS_EMPLEADO ORDER BY PER_COD_PERMISO"
+    Private Const Contraseñas As String = "SELECT contraseña FROM empleados ORDER BY codigo"
 
     Private Shared Function Abrir_permisos(ByVal bd As ConexionBD.ConexionBD) As frmPermisos
         Dim f = frmPermisos.Instance(bd, Utilidades(bd))
@@ -145,7 +146,7 @@ Public Class PermisosTests
         Assert.True(Buscar(Of Panel)(f, "frCambioContraseñas").Visible)
         Escribir(f, "txtAntigua", "a1", "txtNueva", "n'1", "txtConfirmacion", "n'1")
         Pulsar(f, "cmdAceptar")
-        Assert.Equal({"n'1", "b2"}, Filas(bd, "SELECT contraseña FROM empleados ORDER BY codigo"))
+        Assert.Equal({"n'1", "b2"}, Filas(bd, Contraseñas))
         Assert.True(Buscar(Of Panel)(f, "Panel6").Visible)
         Pulsar(f, "Button1")
         Assert.False(Buscar(Of Panel)(f, "frCambioContraseñas").Visible)
@@ -159,7 +160,7 @@ Public Class PermisosTests
         For Each intento In {({"b2", "n1", "n1"}), ({"a1", "n1", "n2"})}
             Escribir(f, "txtAntigua", intento(0), "txtNueva", intento(1), "txtConfirmacion", intento(2))
             Pulsar(f, "cmdAceptar")
-            Assert.Equal({"a1", "b2"}, Filas(bd, "SELECT contraseña FROM empleados ORDER BY codigo"))
+            Assert.Equal({"a1", "b2"}, Filas(bd, Contraseñas))
         Next
         Assert.False(Buscar(Of Panel)(f, "Panel6").Visible)
         Pulsar(f, "cmdCancelar")
