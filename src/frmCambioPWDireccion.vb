@@ -100,6 +100,11 @@ Public Class frmCambioPWDireccion
 
     End Sub
 
+    Private Sub frmCambioPWDireccion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        'Cerrado también desde la ventana: la próxima Instance crea uno nuevo
+        instancia = Nothing
+    End Sub
+
     Private Sub frmClientes_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Me.BackColor = cData.ObtenerColor_Barras
@@ -238,8 +243,8 @@ Public Class frmCambioPWDireccion
 
         If muestraerror = False Then
 
-            'Si el apellido materno sobrepasa los 5 caracteres (es una mínima comprobación)
-            If txtApellidoMadre.Text.Length > 5 Then
+            'Si el apellido materno tiene al menos 5 caracteres (es una mínima comprobación)
+            If txtApellidoMadre.Text.Length >= 5 Then
 
                 If recordando Then
                     'Comprobamos que coincida la Fecha y ApellidoMadre

@@ -90,9 +90,9 @@ Public Class CambioPWTests
         Dim bd = Abrir("paso2", Cuenta)
         Dim f = Primer_paso(bd, "clave")
         Fecha(f, 3, 4, 1980)
-        Escribir(f, "txtApellidoMadre", "Fernández")
-        Pulsar(f, "cmdAceptarFin")
-        Assert.Equal({"cliente|03/04/1980|Fernández", "usuario|n'1|"}, Filas(bd, Filas_cuenta))
+        Escribir(f, "txtApellidoMadre", "Gómez")
+        Assert.Equal(0, CerrandoMensajes(Sub() Pulsar(f, "cmdAceptarFin")))
+        Assert.Equal({"cliente|03/04/1980|Gómez", "usuario|n'1|"}, Filas(bd, Filas_cuenta))
         Assert.True(Buscar(Of Panel)(f, "Panel3").Visible)
     End Sub
 
@@ -174,7 +174,10 @@ Public Class CambioPWTests
         Assert.Equal(Color.White, antigua.BackColor)
         Pulsar(f, "cmdCancelar")
         Assert.True(f.IsDisposed)
-        Assert.NotSame(f, Abrir_cambio(bd, False))
+        Dim otro = Abrir_cambio(bd, False)
+        Assert.NotSame(f, otro)
+        otro.Close()
+        Assert.False(Abrir_cambio(bd, False).IsDisposed)
     End Sub
 
 End Class
