@@ -56,12 +56,13 @@ Partial Public Class frmPermisos
         Dim miNode As TreeNode
 
         If Me._isInitialized = True Then
+            Me._isInitialized = False
             For Each miNode In Me.trvPermisos.Nodes
                 miNode.Checked = True
                 Me.SetNodeCheckedRecursive(miNode, True)
 
             Next
-            Me._isInitialized = False
+            Me._isInitialized = True
         End If
 
     End Sub
@@ -86,9 +87,12 @@ Partial Public Class frmPermisos
     Private Sub ApplyPasswordChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         If Me.txtAntigua.Text = Me._employee.contraseña And Me.txtNueva.Text = Me.txtConfirmacion.Text Then
             Me._database.Update_BD_Local("empleados", "contraseña ='" + Me.txtNueva.Text.Replace("'", "''") + "'", "codigo= " + Me._employee.codigo)
+            Me._employee.contraseña = Me.txtNueva.Text
             Panel4.Visible = True
             Button1.Visible = True
             Panel6.Visible = True
+        Else
+            Panel6.Visible = False
         End If
     End Sub
 End Class

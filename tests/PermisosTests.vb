@@ -111,6 +111,11 @@ Public Class PermisosTests
         recorrer(Arbol(f).Nodes)
         Assert.True(todos.Count > 100)
         Assert.All(todos, Sub(n) Assert.True(n.Checked, n.FullPath))
+        Dim primero = Arbol(f).Nodes(0)
+        primero.Checked = False
+        Assert.False(primero.Nodes(0).Checked)
+        Pulsar(f, "Button2")
+        Assert.True(primero.Nodes(0).Checked)
     End Sub
 
     <Fact>
@@ -150,6 +155,12 @@ Public Class PermisosTests
         Assert.True(Buscar(Of Panel)(f, "Panel6").Visible)
         Pulsar(f, "Button1")
         Assert.False(Buscar(Of Panel)(f, "frCambioContraseñas").Visible)
+        Pulsar(f, "cmdCambiarContraseña")
+        Escribir(f, "txtAntigua", "n'1", "txtNueva", "n2", "txtConfirmacion", "n2")
+        Pulsar(f, "cmdAceptar")
+        Assert.Equal({"n2", "b2"}, Filas(bd, Contraseñas))
+        Pulsar(f, "cmdAceptar")
+        Assert.False(Buscar(Of Panel)(f, "Panel6").Visible)
     End Sub
 
     <Fact>
