@@ -27,6 +27,13 @@ Public Class CambioPWTests
         Return f
     End Function
 
+    ''' <summary>Pasa el segundo paso con el 3/4/1980 y el apellido dado; devuelve cuántos mensajes cerró.</summary>
+    Private Shared Function Segundo_paso(ByVal f As Form, ByVal apellido As String) As Integer
+        Fecha(f, 3, 4, 1980)
+        Escribir(f, "txtApellidoMadre", apellido)
+        Return CerrandoMensajes(Sub() Pulsar(f, "cmdAceptarFin"))
+    End Function
+
     ''' <summary>Cada control cabe en su contenedor, así que se ve entero y se puede pulsar.</summary>
     Private Shared Sub Cabe(ByVal c As Control)
         For Each h As Control In c.Controls
@@ -89,9 +96,7 @@ Public Class CambioPWTests
     Public Sub SegundoPasoGuardaContraseñaFechaYApellido()
         Dim bd = Abrir("paso2", Cuenta)
         Dim f = Primer_paso(bd, "clave")
-        Fecha(f, 3, 4, 1980)
-        Escribir(f, "txtApellidoMadre", "Gómez")
-        Assert.Equal(0, CerrandoMensajes(Sub() Pulsar(f, "cmdAceptarFin")))
+        Assert.Equal(0, Segundo_paso(f, "Gómez"))
         Assert.Equal({"cliente|03/04/1980|Gómez", "usuario|n'1|"}, Filas(bd, Filas_cuenta))
         Assert.True(Buscar(Of Panel)(f, "Panel3").Visible)
     End Sub
@@ -100,16 +105,12 @@ Public Class CambioPWTests
     Public Sub SegundoPasoSinCuentaLaInsertaYEnMistabletsEscribeElCliente()
         Dim bd = Abrir("paso2nueva")
         Dim f = Primer_paso(bd, "")
-        Fecha(f, 3, 4, 1980)
-        Escribir(f, "txtApellidoMadre", "Fernández")
-        Pulsar(f, "cmdAceptarFin")
+        Segundo_paso(f, "Fernández")
         Assert.Equal({"cliente|03/04/1980|Fernández", "usuario|n'1|"}, Filas(bd, Filas_cuenta))
         Pulsar(f, "cmd_Salir")
         bd = Abrir("esp_carruajes", "INSERT INTO clientes (id_cliente) VALUES (4), (5);", idCliente:=4)
         f = Primer_paso(bd, "")
-        Fecha(f, 3, 4, 1980)
-        Escribir(f, "txtApellidoMadre", "Fernández")
-        Pulsar(f, "cmdAceptarFin")
+        Segundo_paso(f, "Fernández")
         Assert.Equal({"4|n'1|03/04/1980|Fernández", "5|||"}, Filas(bd, "SELECT id_cliente, password, fecha_nacimiento, apellido_madre FROM clientes ORDER BY id_cliente"))
         Assert.Empty(Filas(bd, Filas_cuenta))
     End Sub
