@@ -60,8 +60,7 @@ Partial Public Class frmPermisos
     End Function
 
     Private Sub Ev_ClickBoton(obj As Object, objetoPanel As Object)
-        Dim obj_Context As New PanelTactil.ObjetoPanel
-        obj_Context = CType(objetoPanel, PanelTactil.ObjetoPanel)
+        Dim obj_Context As PanelTactil.ObjetoPanel = CType(objetoPanel, PanelTactil.ObjetoPanel)
         _employee = obj_Context.Valor
         frSelEmpleado.Visible = False
         frPermisos.Visible = True

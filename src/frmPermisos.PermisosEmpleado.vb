@@ -9,7 +9,7 @@ Partial Public Class frmPermisos
         frPermisos.Visible = False
 
         frSelEmpleado.Left = 0
-        frSelEmpleado.Top = fr_cabecera.Top + fr_cabecera.Height + 0
+        frSelEmpleado.Top = fr_cabecera.Top + fr_cabecera.Height
 
         frPermisos.Location = frSelEmpleado.Location
         frPermisos.Size = frSelEmpleado.Size
@@ -37,7 +37,7 @@ Partial Public Class frmPermisos
     End Sub
 
     Private Sub OpenYoutube(sender As Object, e As EventArgs) Handles cmdYoutube.Click
-        Dim proceso1 As Process = Process.Start("https://www.youtube.com/watch?v=tutorial0001")
+        Process.Start("https://www.youtube.com/watch?v=tutorial0001")
     End Sub
 
     Private Sub OpenHelpFile(sender As Object, e As EventArgs) Handles cmdAyuda.Click
@@ -46,7 +46,7 @@ Partial Public Class frmPermisos
         If IO.File.Exists(Application.StartupPath + "\Ayuda\00 Informacion\Ingresar_empleados_y_configurar_permisos.pdf") Then
             Process.Start(Application.StartupPath + "\Ayuda\00 Informacion\Ingresar_empleados_y_configurar_permisos.pdf")
         Else
-            Dim respuesta As MsgBoxResult = MsgBox("No se puede encontrar el archivo o vídeo de ayuda: " + Application.StartupPath +
+            MsgBox("No se puede encontrar el archivo o vídeo de ayuda: " + Application.StartupPath +
                    "\Ayuda\00 Informacion\Ingresar_empleados_y_configurar_permisos.pdf" +
                    " pulse el enlace de youtube para acceder a un vídeo tutorial sobre el funcionamiento de programa",
                    MsgBoxStyle.OkOnly)
@@ -58,11 +58,10 @@ Partial Public Class frmPermisos
     Private Sub ApplyChanges(sender As Object, e As EventArgs) Handles cmdAplicarCambios.Click
 
 
-        Dim resultado As Integer
         ' The employee's stored permissions are all deleted before the checked nodes are written
         ' back, so the result replaces the old set rather than merging with it, and unchecked
         ' nodes need no delete statement.
-        resultado = _database.GrabacionBD(My.Resources.Eliminar_permisos_por_empleado + _employee.codigo)
+        _database.GrabacionBD(My.Resources.Eliminar_permisos_por_empleado + _employee.codigo)
 
         SavePermissions()
 
@@ -82,7 +81,7 @@ Partial Public Class frmPermisos
 
             Else
 
-                RevokeUncheckedNodes(DirectCast(nodo2N, TreeNode))
+                RevokeUncheckedNodes(nodo2N)
 
             End If
 
@@ -104,7 +103,7 @@ Partial Public Class frmPermisos
 
             If NH2.Nodes.Count > 0 Then
                 For Each nod As TreeNode In NH2.Nodes
-                    RevokeUncheckedNodes(DirectCast(nod, TreeNode))
+                    RevokeUncheckedNodes(nod)
                 Next
             End If
 
@@ -125,7 +124,7 @@ Partial Public Class frmPermisos
                 My.Resources._formulario + permiso.boton + My.Resources._host + CStr(_database.idCliente) +
                 My.Resources._bd
 
-            Dim valor_insertar As Integer = _database.GrabacionBD(instruccion_SQL)
+            _database.GrabacionBD(instruccion_SQL)
         Else
             instruccion_SQL =
                 My.Resources.Insertar_permisosempF + CStr(codigo_empleado) + My.Resources.codigo_acceso +
@@ -241,7 +240,7 @@ Partial Public Class frmPermisos
         nodoH = CreateNode(New Permisos(boton, mdl, My.Resources.Debe_ser_ejecutable),
                              My.Resources.Botones_del_formulario)
 
-        Dim valor As Integer = nodo.Nodes.Add(nodoH)
+        nodo.Nodes.Add(nodoH)
         nodoH = CreateNode(New Permisos(boton, mdl, My.Resources.Titulo_texto),
                              My.Resources.Titular)
 
