@@ -82,7 +82,7 @@ Partial Public Class frmPermisos
     End Sub
 
     ''' <summary>
-    ''' Boton para aceppartr el cambio de contraseña
+    ''' Boton para aceptar el cambio de contraseña
     ''' </summary>
     Private Sub ApplyPasswordChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         If Me.txtAntigua.Text = Me._employee.contraseña And Me.txtNueva.Text = Me.txtConfirmacion.Text Then

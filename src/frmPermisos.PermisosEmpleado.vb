@@ -73,15 +73,15 @@ Partial Public Class frmPermisos
 
         ' A checked top-level node is recorded alone and its children are not visited, so a
         ' checked node stands for its whole branch.
-        For Each nodo2N As TreeNode In trvPermisos.Nodes
+        For Each nodo As TreeNode In trvPermisos.Nodes
 
-            If nodo2N.Checked Then
+            If nodo.Checked Then
 
-                RecordPermission(DirectCast(nodo2N.Tag, Permisos), _employee.codigo)
+                RecordPermission(DirectCast(nodo.Tag, Permisos), _employee.codigo)
 
             Else
 
-                RevokeUncheckedNodes(nodo2N)
+                RecordCheckedNodes(nodo)
 
             End If
 
@@ -94,16 +94,16 @@ Partial Public Class frmPermisos
     ''' This records the first checked node on each branch and stops descending there; a branch with
     ''' nothing checked writes nothing.
     ''' </summary>
-    Private Sub RevokeUncheckedNodes(ByVal NH2 As TreeNode)
+    Private Sub RecordCheckedNodes(ByVal nodo As TreeNode)
 
-        If NH2.Checked Then
+        If nodo.Checked Then
 
-            RecordPermission(DirectCast(NH2.Tag, Permisos), _employee.codigo)
+            RecordPermission(DirectCast(nodo.Tag, Permisos), _employee.codigo)
         Else
 
-            If NH2.Nodes.Count > 0 Then
-                For Each nod As TreeNode In NH2.Nodes
-                    RevokeUncheckedNodes(nod)
+            If nodo.Nodes.Count > 0 Then
+                For Each nod As TreeNode In nodo.Nodes
+                    RecordCheckedNodes(nod)
                 Next
             End If
 

@@ -14,7 +14,7 @@ Partial Public Class frmPermisos
     Private Shared _instance As frmPermisos
 
     'Requerido por el Diseñador de Windows Forms
-    Private _components As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents frPermisos As Panel
     Friend WithEvents lblTitulo As Label
@@ -54,8 +54,6 @@ Partial Public Class frmPermisos
 
     Private _database As ConexionBD.ConexionBD
     Private _isInitialized As Boolean
-    Private _statusText As String
-    Private _changesPending As Boolean
     Private _employee As Empleado
 
 
