@@ -5,19 +5,9 @@ Namespace Global.AccessControl.Support
         Public Shared Property Value As ConexionBD.Empleado
     End Class
 
-    Public NotInheritable Class PermissionsFormHolder
-        Public Shared Property Value As NivelesAcceso.frmPermisos
-    End Class
-
     Public NotInheritable Class FeatureFlags
         Public Shared Property Enabled As Boolean
         Public Shared Property Mistablets As Boolean
-
-        Public Shared ReadOnly Property IsEnabled As Boolean
-            Get
-                Return Enabled
-            End Get
-        End Property
     End Class
 
 End Namespace

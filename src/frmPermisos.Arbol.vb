@@ -6,7 +6,7 @@ Partial Public Class frmPermisos
     ''' Rebuilds the whole permission tree on each call. Top-level sections appear in the order of
     ''' their Nodes.Add calls. Which sections and entries exist depends on three inputs: the value
     ''' read just below, the comparison of DatabaseType with GetText(5168), and
-    ''' FeatureFlags.IsEnabled.
+    ''' FeatureFlags.Enabled.
     ''' </summary>
     Private Sub LoadPermissionTree()
 
@@ -233,7 +233,7 @@ Partial Public Class frmPermisos
 
         ' Added after the database-dependent entries, so when the flag is on this entry is always
         ' the last child of the section.
-        If FeatureFlags.IsEnabled Then
+        If FeatureFlags.Enabled Then
             nodo.Nodes.Add(CreateNode(New Permisos(StringLookup.GetText(7440), StringLookup.GetText(6761), StringLookup.GetText(13144)), StringLookup.GetText(13161)))
         End If
 

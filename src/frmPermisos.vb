@@ -92,10 +92,9 @@ Partial Public Class frmPermisos
 
     Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmPermisos
         Get
-            ' A new form is built only when _instance is the same object as
-            ' PermissionsFormHolder.Value; otherwise the existing form is activated and returned,
-            ' and _bd and _ut are not used.
-            If _instance Is PermissionsFormHolder.Value Then
+            ' A new form is built only when none is open (closing the form clears _instance);
+            ' otherwise the open form is activated and returned, and _bd and _ut are not used.
+            If _instance Is Nothing Then
                 _instance = New frmPermisos(_bd, _ut)
             Else
                 _instance.Activate()
