@@ -105,7 +105,7 @@ Public Class frmCambioPWDireccion
         instancia = Nothing
     End Sub
 
-    Private Sub frmClientes_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmCambioPWDireccion_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Me.BackColor = cData.ObtenerColor_Barras
 
@@ -164,7 +164,7 @@ Public Class frmCambioPWDireccion
             Process.Start(Application.StartupPath + "\Ayuda.pdf")
         Else
             MsgBox("El fichero de ayuda " + "'Ayuda.pdf' " + "no se encuentra en la ruta: " + Application.StartupPath +
-                   ChrW(13) + "Busque dicho archivo en la ruta indicada y pruebe otra vez.", MsgBoxStyle.OkOnly)
+                   vbCr + "Busque dicho archivo en la ruta indicada y pruebe otra vez.", MsgBoxStyle.OkOnly)
         End If
 
 
@@ -205,7 +205,7 @@ Public Class frmCambioPWDireccion
                 Panel6.Visible = True
 
             Else        'Si no son iguales
-                MsgBox("Las contraseñas no son iguales..." + ChrW(13) + "Vuelva a repetir la operación",
+                MsgBox("Las contraseñas no son iguales..." + vbCr + "Vuelva a repetir la operación",
                     MsgBoxStyle.OkOnly, Title:="Contraseñas no coinciden")
 
                 txtPwNueva.Text = ""
@@ -317,24 +317,24 @@ Public Class frmCambioPWDireccion
                                My.Resources.NombresRecursos.cierre_idcliente)
             Else
                 'FIN MISTABLETS SOLO ->
-                Dim sdevuel As Integer = bd.GrabacionBD(My.Resources.NombresRecursos.Insert_UsuarioCBD &
-                              pwNueva & My.Resources.NombresRecursos.insert_cierreabrecolum)
+                bd.GrabacionBD(My.Resources.NombresRecursos.Insert_UsuarioCBD &
+                               pwNueva & My.Resources.NombresRecursos.insert_cierreabrecolum)
             End If
         End If
     End Sub
 
-    Private Sub BD_Actualizamos_Cliente(ByVal Sqlsdevuel As String, ByVal sSqlApellido As String)
+    Private Sub BD_Actualizamos_Cliente(ByVal sFechaNacimiento As String, ByVal sApellido As String)
 
         'Actualizamos el cliente principal con los nuevos datos
         Dim sSql As String = My.Resources.NombresRecursos.ConsultaClienteCBD
 
         Dim data As DataTableReader = bd.ConsultaBD_DataTableReader(sSql)
 
-        Dim apellido As String = Replace(sSqlApellido, "'", "''")
+        Dim apellido As String = Replace(sApellido, "'", "''")
 
         'Conseguimos el usuario de la BD
         If data.Read Then
-            Dim scamposSO As String = My.Resources.NombresRecursos.campo_bd & Sqlsdevuel & My.Resources.NombresRecursos.where_bd
+            Dim scamposSO As String = My.Resources.NombresRecursos.campo_bd & sFechaNacimiento & My.Resources.NombresRecursos.where_bd
             scamposSO += My.Resources.NombresRecursos.campo_apellido_bd & apellido & My.Resources.NombresRecursos.where_bd
             Dim stablas As String = My.Resources.NombresRecursos.stbl_cliente_bd
             bd.Update_BD_Local(My.Resources.NombresRecursos.UpdateTablasBD, scamposSO, stablas)
@@ -344,7 +344,7 @@ Public Class frmCambioPWDireccion
             'MISTABLETS SOLO ->
             If FeatureFlags.Mistablets Then
                 bd.GrabacionBD(My.Resources.NombresRecursos.UpdateClienteBD_nacim &
-                               Sqlsdevuel &
+                               sFechaNacimiento &
                                My.Resources.NombresRecursos.insert_separcol_ap &
                                apellido &
                                My.Resources.NombresRecursos.Where_Usuario_password &
@@ -352,11 +352,11 @@ Public Class frmCambioPWDireccion
                                My.Resources.NombresRecursos.cierre_idcliente)
             Else        'Si hay que colocar la contraseña de la BD
                 'FIN MISTABLETS SOLO ->
-                Dim sdevuel As Integer = bd.GrabacionBD(My.Resources.NombresRecursos.Insert_UsuarioCBD_ap &
-                              Sqlsdevuel &
-                              My.Resources.NombresRecursos.insert_separcol_ap &
-                              apellido &
-                              My.Resources.NombresRecursos.insert_cierreabrecolum)
+                bd.GrabacionBD(My.Resources.NombresRecursos.Insert_UsuarioCBD_ap &
+                               sFechaNacimiento &
+                               My.Resources.NombresRecursos.insert_separcol_ap &
+                               apellido &
+                               My.Resources.NombresRecursos.insert_cierreabrecolum)
             End If
         End If
     End Sub
@@ -366,13 +366,13 @@ Public Class frmCambioPWDireccion
 
     End Sub
 
-    Private Sub RecuerdataPW(sender As Object, e As EventArgs) Handles cmdRecuerdaPW.Click
+    Private Sub cmdRecuerdaPW_Click(sender As Object, e As EventArgs) Handles cmdRecuerdaPW.Click
 
         'Hay que comprobar que si ha trabajado en el programa en varios centros aparezca no solo el del state office
         If ObtenerPassword() <> "" Then
             MsgBox("La contraseña que recuerdas es la que has utilizado en TODOS los servicios" +
-                   ChrW(13) + "Debería recordar también que trabaja en otras aplicaciones desde esa misma contraseña." +
-                   ChrW(13) + ChrW(13) + "(Correo de la casa, Microsoft 360, .... Multitud de programas de internet)", MsgBoxStyle.OkOnly, Title:="Recordando password")
+                   vbCr + "Debería recordar también que trabaja en otras aplicaciones desde esa misma contraseña." +
+                   vbCr + vbCr + "(Correo de la casa, Microsoft 360, .... Multitud de programas de internet)", MsgBoxStyle.OkOnly, Title:="Recordando password")
 
         Else
             'Actualizamos el estado de recuerdo de la contraseña
@@ -389,7 +389,7 @@ Public Class frmCambioPWDireccion
     End Sub
 
 
-    Private Function ValidacionSegundaPw(ByVal Sqlsdevuel As String, ByVal sSqlApellido As String) As Boolean
+    Private Function ValidacionSegundaPw(ByVal sFechaNacimiento As String, ByVal sApellido As String) As Boolean
 
         Dim devuelve As Boolean = False
         Dim sSql As String = My.Resources.NombresRecursos.ConsultaClienteCBD
@@ -397,8 +397,8 @@ Public Class frmCambioPWDireccion
 
         'Conseguimos el usuario de la BD
         If data.Read Then
-            If data.Item(My.Resources.NombresRecursos.campo_fecha_nac_bd) = Sqlsdevuel And
-                    LCase(data.Item(My.Resources.NombresRecursos.apellido_bd).ToString()) = LCase(sSqlApellido) Then
+            If data.Item(My.Resources.NombresRecursos.campo_fecha_nac_bd) = sFechaNacimiento And
+                    LCase(data.Item(My.Resources.NombresRecursos.apellido_bd).ToString()) = LCase(sApellido) Then
                 devuelve = True
             End If
         Else
@@ -418,7 +418,7 @@ Public Class frmCambioPWDireccion
 
     End Function
 
-    Private Sub CerraError(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub CerrarError(sender As Object, e As EventArgs) Handles Button1.Click
 
         'Cerramos el panel del error
         panelError.Visible = False
